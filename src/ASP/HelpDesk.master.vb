@@ -1,0 +1,80 @@
+Imports System.Web.UI
+Imports System.Web.UI.HtmlControls
+Imports System.Web.UI.WebControls
+
+Namespace ASP
+''' <summary>
+''' Master page class built from ~/HelpDesk.master: the html around every help-desk page, with a
+''' server head for the theme's stylesheet and a server form that holds the page's content.
+''' </summary>
+<System.Runtime.CompilerServices.CompilerGlobalScope()> _
+Public Class helpdesk_master
+    Inherits Global.System.Web.UI.MasterPage
+
+    Protected WithEvents Head1 As HtmlHead
+    Protected WithEvents form1 As HtmlForm
+    Protected WithEvents CPH_HelpDesk As ContentPlaceHolder
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Public Sub New()
+        MyBase.New()
+        Me.AppRelativeVirtualPath = "~/HelpDesk.master"
+        ' The page's content templates are matched against these names.
+        Me.ContentPlaceHolders.Add("cph_helpdesk")
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Private Function __BuildControlHead1() As HtmlHead
+        Dim ctrl As New HtmlHead("head")
+        Me.Head1 = ctrl
+        ctrl.ID = "Head1"
+        Dim title As New HtmlTitle()
+        title.Text = "Help Desk"
+        Dim parser As IParserAccessor = ctrl
+        parser.AddParsedSubObject(title)
+        Return ctrl
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Private Function __BuildControlCPH_HelpDesk() As ContentPlaceHolder
+        Dim ctrl As New ContentPlaceHolder()
+        Me.CPH_HelpDesk = ctrl
+        ctrl.ID = "CPH_HelpDesk"
+        If Me.ContentTemplates IsNot Nothing AndAlso Me.ContentTemplates.Contains("CPH_HelpDesk") Then
+            CType(Me.ContentTemplates("CPH_HelpDesk"), ITemplate).InstantiateIn(ctrl)
+        End If
+        Return ctrl
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Private Function __BuildControlform1() As HtmlForm
+        Dim ctrl As New HtmlForm()
+        Me.form1 = ctrl
+        ctrl.ID = "form1"
+        Dim parser As IParserAccessor = ctrl
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & "        "))
+        Dim placeHolder As ContentPlaceHolder = Me.__BuildControlCPH_HelpDesk()
+        parser.AddParsedSubObject(placeHolder)
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
+        Return ctrl
+    End Function
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Private Sub __BuildControlTree(ByVal __ctrl As helpdesk_master)
+        Dim parser As IParserAccessor = __ctrl
+        parser.AddParsedSubObject(New LiteralControl("<!DOCTYPE html>" & vbCrLf & "<html>" & vbCrLf))
+        Dim head As HtmlHead = Me.__BuildControlHead1()
+        parser.AddParsedSubObject(head)
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & "<body>" & vbCrLf & "    "))
+        Dim form As HtmlForm = Me.__BuildControlform1()
+        parser.AddParsedSubObject(form)
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & "</body>" & vbCrLf & "</html>" & vbCrLf))
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub FrameworkInitialize()
+        MyBase.FrameworkInitialize()
+        Me.__BuildControlTree(Me)
+    End Sub
+End Class
+End Namespace
