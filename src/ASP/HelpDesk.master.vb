@@ -11,10 +11,6 @@ Namespace ASP
 Public Class helpdesk_master
     Inherits Global.System.Web.UI.MasterPage
 
-    Protected WithEvents Head1 As HtmlHead
-    Protected WithEvents form1 As HtmlForm
-    Protected WithEvents CPH_HelpDesk As ContentPlaceHolder
-
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New()
         MyBase.New()
@@ -26,19 +22,13 @@ Public Class helpdesk_master
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControlHead1() As HtmlHead
         Dim ctrl As New HtmlHead("head")
-        Me.Head1 = ctrl
         ctrl.ID = "Head1"
-        Dim title As New HtmlTitle()
-        title.Text = "Help Desk"
-        Dim parser As IParserAccessor = ctrl
-        parser.AddParsedSubObject(title)
         Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControlCPH_HelpDesk() As ContentPlaceHolder
         Dim ctrl As New ContentPlaceHolder()
-        Me.CPH_HelpDesk = ctrl
         ctrl.ID = "CPH_HelpDesk"
         If Me.ContentTemplates IsNot Nothing AndAlso Me.ContentTemplates.Contains("CPH_HelpDesk") Then
             CType(Me.ContentTemplates("CPH_HelpDesk"), ITemplate).InstantiateIn(ctrl)
@@ -49,7 +39,6 @@ Public Class helpdesk_master
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControlform1() As HtmlForm
         Dim ctrl As New HtmlForm()
-        Me.form1 = ctrl
         ctrl.ID = "form1"
         Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "        "))
