@@ -25,7 +25,7 @@ Partial Class LoanApplicationRequest
         ' A non-numeric query value makes this conversion throw.
         custID = HttpContext.Current.Request.QueryString("CustomerID")
         subCustId = HttpContext.Current.Request.QueryString("SubCustID")
-        ViewState("Connection") = MyBase.ConnString
+        Session("Connection") = MyBase.ConnString
         Message.Hide(Me)
         If Not Page.IsPostBack Then
             Session("HitCount") = Nothing

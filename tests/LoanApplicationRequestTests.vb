@@ -39,6 +39,7 @@ Public Class LoanApplicationRequestTests
         Dim logged As Integer = PageLoadedLines()
         Dim html As String = GetPage("CustomerID=9001&SubCustID=1")
         Assert.Equal(appId, ViewStateValue(html, "AppID"))
+        Assert.Null(ViewStateValue(html, "Connection"))
         Assert.Equal(logged + 1, PageLoadedLines())
     End Sub
 
