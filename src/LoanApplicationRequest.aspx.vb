@@ -34,8 +34,7 @@ Partial Class LoanApplicationRequest
 
             ' Runs on the first load only. Postbacks read AppID back from view state and do not
             ' call GetAppId again.
-            Dim intAppID As Integer = CInt(GetAppId(custID, subCustId, "LA"))
-            ViewState("AppID") = intAppID
+            ViewState("AppID") = GetAppId(custID, subCustId, "LA")
         End If
 
     End Sub
