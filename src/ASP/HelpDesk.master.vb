@@ -42,8 +42,7 @@ Public Class helpdesk_master
         ctrl.ID = "form1"
         Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "        "))
-        Dim placeHolder As ContentPlaceHolder = Me.__BuildControlCPH_HelpDesk()
-        parser.AddParsedSubObject(placeHolder)
+        parser.AddParsedSubObject(Me.__BuildControlCPH_HelpDesk())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
         Return ctrl
     End Function
@@ -52,11 +51,9 @@ Public Class helpdesk_master
     Private Sub __BuildControlTree(ByVal __ctrl As helpdesk_master)
         Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl("<!DOCTYPE html>" & vbCrLf & "<html>" & vbCrLf))
-        Dim head As HtmlHead = Me.__BuildControlHead1()
-        parser.AddParsedSubObject(head)
+        parser.AddParsedSubObject(Me.__BuildControlHead1())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "<body>" & vbCrLf & "    "))
-        Dim form As HtmlForm = Me.__BuildControlform1()
-        parser.AddParsedSubObject(form)
+        parser.AddParsedSubObject(Me.__BuildControlform1())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "</body>" & vbCrLf & "</html>" & vbCrLf))
     End Sub
 

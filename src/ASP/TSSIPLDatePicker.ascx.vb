@@ -29,8 +29,7 @@ Public Class usercontrols_tssipldatepicker_ascx
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControlTree(ByVal __ctrl As usercontrols_tssipldatepicker_ascx)
         Dim parser As IParserAccessor = __ctrl
-        Dim dateBox As TextBox = Me.__BuildControluxDate()
-        parser.AddParsedSubObject(dateBox)
+        parser.AddParsedSubObject(Me.__BuildControluxDate())
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()> _
